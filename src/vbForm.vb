@@ -175,8 +175,9 @@ Public Class vbForm
     Private Sub Button7_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         'Exit the application
         DwgView1.UnloadPDF()
-        ' Application.Exit still raises FormClosed, so the temp folder cleanup there also runs and
-        ' UnloadPDF is called a second time.
+        ' Close raises FormClosed, so the temp folder cleanup there also runs and UnloadPDF is
+        ' called a second time; Mono's Application.Exit closes the form without raising it.
+        Me.Close()
         System.Windows.Forms.Application.Exit()
     End Sub
 
