@@ -163,8 +163,9 @@ Public Class FormTests
     <Fact>
     Public Sub Buttons8To11MoveBetweenPages()
         OpenSample()
+        form.Button10.PerformClick()
+        Assert.Equal(2, form.DwgView1.Page)
         form.Button11.PerformClick()
-        Assert.Equal(3, form.DwgView1.Page)
         form.Button10.PerformClick()
         Assert.Equal(3, form.DwgView1.Page)
         form.Button9.PerformClick()
