@@ -197,7 +197,7 @@ Public Class FormTests
         Assert.True(form.DwgView1.DisableTextCopy)
         Assert.EndsWith("Switched off: save-as dialog, preferences dialog, document properties dialog, popup menus, text copying, toolbar, save dialog", form.DwgView1.Text)
 
-        Assert.Empty(Boxes.During(Sub() form.Button19.PerformClick()))
+        Assert.Empty(Press(form.Button19))
         Assert.DoesNotContain(form.GroupBox1.Controls.OfType(Of CheckBox)(), Function(box) box.Checked)
         Assert.False(form.DwgView1.DisableTextCopy)
         Assert.DoesNotContain("Switched off", form.DwgView1.Text)
