@@ -78,10 +78,9 @@ Public Class vbForm
             'Open a DWG file from your harddrive and create/open a PDF
             If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                 sDWGfileName = OpenFileDialog1.FileName
-                ' TempPath ends in "\", so the bare file name is appended straight after it.
-                ' Replace is case-sensitive: "plan.dwg" gives "plan.pdf", but "PLAN.DWG", .dxf and
-                ' .dwf names are kept as they are.
-                sPDFfilename = DwgView1.TempPath & OpenFileDialog1.SafeFileName.Replace(".dwg", ".pdf")
+                ' TempPath ends in "\", so the bare file name is appended straight after it, with
+                ' its extension (.dwg, .dxf or .dwf, in any case) changed to .pdf.
+                sPDFfilename = DwgView1.TempPath & IO.Path.ChangeExtension(OpenFileDialog1.SafeFileName, ".pdf")
                 strError = ""
                 ' Refresh paints the label now, because the conversion below holds the UI thread
                 ' until it finishes.

@@ -77,6 +77,12 @@ Public Class FormTests
         Finally
             IO.Directory.Delete(form.DwgView1.Path)
         End Try
+
+        ' Any other extension, in any case, still gives a .pdf name.
+        Dim other = IO.Path.Combine(IO.Path.GetTempPath(), "SITE.DXF")
+        IO.File.WriteAllText(other, "AC1024 placeholder")
+        Assert.Equal(2, Press(form.Button1, "", other).Count)
+        Assert.EndsWith("TEMP\SITE.pdf", form.DwgView1.Path)
     End Sub
 
     <Fact>
